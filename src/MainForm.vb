@@ -23,7 +23,7 @@ Partial Class MainForm
         ' An empty DomainName means the computer is in no domain; the rename dialog opens only in
         ' that case.
         If (System.Net.NetworkInformation.IPGlobalProperties.GetIPGlobalProperties().DomainName = String.Empty) Then
-            My.Forms.RenameComputerForm.ShowDialog()
+            My.Forms.HostNameForm.ShowDialog()
         Else
             MsgBox(StringDecryptor.Lookup(638870797), MsgBoxStyle.Exclamation, StringDecryptor.Lookup(638870908))
         End If

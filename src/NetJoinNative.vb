@@ -35,4 +35,27 @@ Module NetJoinNative
         ByVal lpBuffer As String) As Integer
     End Function
 
+    ''' <summary>
+    ''' Flags of NetJoinDomain, with the Windows API's values.
+    ''' </summary>
+    Public Enum DomainJoinOptions
+        JoinDomain = &H1
+        AcctCreate = &H2
+        DomainJoinIfJoined = &H20
+    End Enum
+
+    ''' <summary>
+    ''' Flags of NetUnjoinDomain, with the Windows API's values.
+    ''' </summary>
+    Public Enum DomainUnjoinOptions
+        AcctDelete = &H4
+    End Enum
+
+    ''' <summary>
+    ''' The name types of SetComputerNameEx, with the Windows API's values.
+    ''' </summary>
+    Public Enum ComputerNameFormat
+        ComputerNamePhysicalDnsHostname = 5
+    End Enum
+
 End Module
