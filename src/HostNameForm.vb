@@ -20,7 +20,7 @@ Public NotInheritable Class HostNameForm
             If NetJoinNative.SetComputerNameEx(NetJoinNative.ComputerNameFormat.ComputerNamePhysicalDnsHostname, HostNameTextBox.Text) <> 0 Then
                 MsgBox("A restart is suggested in order for the change to take effect. Restart now?", MsgBoxStyle.Information, "Restart Suggested")
             Else
-                MsgBox("Could not set hostname, Win32 error code: ", MsgBoxStyle.Critical, "SetComputerNameEx returned False")
+                MsgBox("Could not set hostname, Win32 error code: " & System.Runtime.InteropServices.Marshal.GetLastWin32Error(), MsgBoxStyle.Critical, "SetComputerNameEx returned False")
             End If
         Catch ex As Exception
             'Return the Exception to the user through a MessageBox.
