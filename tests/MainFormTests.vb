@@ -13,7 +13,7 @@ Public Class MainFormTests
     Private Shared ReadOnly Section As String = StringDecryptor.Lookup(638870981)
     Private Shared ReadOnly PasswordKey As String = StringDecryptor.Lookup(638871017)
 
-    <DllImport("libc", SetLastError:=True)>
+    <DllImport("libc")>
     Private Shared Function setdomainname(name As String, length As IntPtr) As Integer
     End Function
 
