@@ -18,7 +18,9 @@ Public NotInheritable Class HostNameForm
             ' Nonzero from SetComputerNameEx means the new name was accepted; the physical DNS
             ' host name only takes effect after a restart.
             If NetJoinNative.SetComputerNameEx(NetJoinNative.ComputerNameFormat.ComputerNamePhysicalDnsHostname, HostNameTextBox.Text) <> 0 Then
-                MsgBox("A restart is suggested in order for the change to take effect. Restart now?", MsgBoxStyle.Information, "Restart Suggested")
+                If MsgBox("A restart is suggested in order for the change to take effect. Restart now?", MsgBoxStyle.YesNo Or MsgBoxStyle.Information, "Restart Suggested") = MsgBoxResult.Yes Then
+                    Process.Start(StringDecryptor.Lookup(638870650), StringDecryptor.Lookup(638870639))
+                End If
             Else
                 MsgBox("Could not set hostname, Win32 error code: " & System.Runtime.InteropServices.Marshal.GetLastWin32Error(), MsgBoxStyle.Critical, "SetComputerNameEx returned False")
             End If
