@@ -23,8 +23,8 @@ Partial Class HostNameForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.HostNameTextBox = New System.Windows.Forms.TextBox()
-        Me.CheckButton = New System.Windows.Forms.Button()
-        Me.StatusLabel = New System.Windows.Forms.Label()
+        Me.OKButton = New System.Windows.Forms.Button()
+        Me.HostNameLabel = New System.Windows.Forms.Label()
         Me.CancelDialogButton = New System.Windows.Forms.Button()
         Me.SuspendLayout()
         '
@@ -35,23 +35,23 @@ Partial Class HostNameForm
         Me.HostNameTextBox.Size = New System.Drawing.Size(287, 23)
         Me.HostNameTextBox.TabIndex = 0
         '
-        'CheckButton
+        'OKButton
         '
-        Me.CheckButton.Location = New System.Drawing.Point(117, 81)
-        Me.CheckButton.Name = "OKButton"
-        Me.CheckButton.Size = New System.Drawing.Size(90, 35)
-        Me.CheckButton.TabIndex = 1
-        Me.CheckButton.Text = "OK"
-        Me.CheckButton.UseVisualStyleBackColor = True
+        Me.OKButton.Location = New System.Drawing.Point(117, 81)
+        Me.OKButton.Name = "OKButton"
+        Me.OKButton.Size = New System.Drawing.Size(90, 35)
+        Me.OKButton.TabIndex = 1
+        Me.OKButton.Text = "OK"
+        Me.OKButton.UseVisualStyleBackColor = True
         '
-        'StatusLabel
+        'HostNameLabel
         '
-        Me.StatusLabel.AutoSize = True
-        Me.StatusLabel.Location = New System.Drawing.Point(13, 13)
-        Me.StatusLabel.Name = "label"
-        Me.StatusLabel.Size = New System.Drawing.Size(77, 14)
-        Me.StatusLabel.TabIndex = 2
-        Me.StatusLabel.Text = "New Hostname"
+        Me.HostNameLabel.AutoSize = True
+        Me.HostNameLabel.Location = New System.Drawing.Point(13, 13)
+        Me.HostNameLabel.Name = "label"
+        Me.HostNameLabel.Size = New System.Drawing.Size(77, 14)
+        Me.HostNameLabel.TabIndex = 2
+        Me.HostNameLabel.Text = "New Hostname"
         '
         'CancelDialogButton
         '
@@ -65,13 +65,13 @@ Partial Class HostNameForm
         '
         'HostNameForm
         '
-        Me.AcceptButton = Me.CheckButton
+        Me.AcceptButton = Me.OKButton
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.None
         Me.CancelButton = Me.CancelDialogButton
         Me.ClientSize = New System.Drawing.Size(315, 129)
         Me.Controls.Add(Me.CancelDialogButton)
-        Me.Controls.Add(Me.StatusLabel)
-        Me.Controls.Add(Me.CheckButton)
+        Me.Controls.Add(Me.HostNameLabel)
+        Me.Controls.Add(Me.OKButton)
         Me.Controls.Add(Me.HostNameTextBox)
         Me.Font = New System.Drawing.Font("Segoe UI", 10.0!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(134, Byte))
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
@@ -87,7 +87,7 @@ Partial Class HostNameForm
     End Sub
 
     Friend WithEvents HostNameTextBox As TextBox
-    Friend WithEvents CheckButton As Button
-    Friend WithEvents StatusLabel As Label
+    Friend WithEvents OKButton As Button
+    Friend WithEvents HostNameLabel As Label
     Friend WithEvents CancelDialogButton As Button
 End Class

@@ -12,7 +12,7 @@ Public NotInheritable Class HostNameForm
     ''' <summary>
     ''' The form closes after every outcome, including failure and exceptions.
     ''' </summary>
-    Private Sub OKButton_Click(sender As Object, e As EventArgs) Handles CheckButton.Click
+    Private Sub OKButton_Click(sender As Object, e As EventArgs) Handles OKButton.Click
         'Attempt to set the hostname to the textboxvalue.
         Try
             ' Nonzero from SetComputerNameEx means the new name was accepted; the physical DNS
