@@ -30,7 +30,7 @@ Module NetJoinNative
     ''' return means failure; SetLastError lets the caller read Marshal.GetLastWin32Error.
     ''' </summary>
     <DllImport("kernel32.dll", EntryPoint:="SetComputerNameEx", CharSet:=CharSet.Ansi, SetLastError:=True)>
-    Public Function SetComputerNameEx(ByVal rhNameType As ComputerNameFormat,
+    Public Function SetComputerNameEx(ByVal NameType As ComputerNameFormat,
         <MarshalAs(UnmanagedType.LPStr)>
         ByVal lpBuffer As String) As Integer
     End Function
